@@ -39,7 +39,7 @@ Public MustInherit Class SuperDao(Of T As SuperDto)
 
         '読み込み処理。sendtoに変換しつつListに追加
         _list = New List(Of T)
-        For Each str In strings
+        For Each str As String In strings
             Dim sendto = toObject(str)
             _list.Add(sendto)
         Next
