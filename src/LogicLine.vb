@@ -31,7 +31,7 @@ Public Class LogicLine
     End Sub
 
     Private Sub send(ByVal cmd As String, ByVal contentType As String, ByVal method As String, Optional ByVal postDataBytes() As Byte = Nothing)
-        Dim req As WebRequest = WebRequest.Create("https://notify-api.line.me/api/" + cmd)
+        Dim req As WebRequest = WebRequest.Create(My.Settings.LineApiUrl + cmd)
 
         req.Method = method
         req.ContentType = contentType
@@ -89,7 +89,7 @@ Public Class LogicLine
         Dim filepath = fileInfo.FullName
         Dim filename As String = Path.GetFileName(filepath)
 
-        Dim url As String = "https://notify-api.line.me/api/" + cmd
+        Dim url As String = My.Settings.LineApiUrl + cmd
         Dim enc As Encoding = Encoding.GetEncoding("UTF-8")
 
         'バウンダリー
