@@ -1,8 +1,8 @@
 Imports System.Collections.Specialized
 
 ''' <summary>
-''' Holds the records in memory, loaded once in the constructor. Only addItem writes back, and
-''' saveSetting rewrites the whole collection.
+''' Holds the records in memory, loaded once in the constructor. Only addItem and deleteItem write
+''' back, and saveSetting rewrites the whole collection.
 ''' </summary>
 Public MustInherit Class SuperDao(Of T As SuperDto)
     Protected _list As List(Of T)
@@ -84,6 +84,12 @@ Public MustInherit Class SuperDao(Of T As SuperDto)
         '新しいIDを採番して登録
         dto.id = crateNewId()
         _list.Add(dto)
+        saveSetting()
+    End Sub
+
+    Public Sub deleteItem(dto As T)
+        '同じIDのデータを削除
+        _list.RemoveAll(Function(item) item.id = dto.id)
         saveSetting()
     End Sub
 
