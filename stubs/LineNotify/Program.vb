@@ -1,7 +1,7 @@
 ' Stand-in for the LINE Notify server, which can't be had here. A small HttpListener on this machine
 ' that takes what LogicLine sends: POST <address>notify with "Authorization: Bearer <token>" and the
 ' form field message. Only the tokens it is started with are accepted; an accepted message is printed
-' as "<token>: <message>" and answered 200, any other token is answered 401.
+' as "<token>: <message>" in UTF-8 and answered 200, any other token is answered 401.
 '
 ' Usage: LineNotify.exe <address, such as http://localhost:8080/api/> <token> [<token> ...]
 Imports System.IO
@@ -13,6 +13,7 @@ Module Program
 
     Sub Main(args As String())
         Dim tokens = args.Skip(1).ToList()
+        Console.OutputEncoding = Encoding.UTF8
         Using listener As New HttpListener
             listener.Prefixes.Add(args(0))
             listener.Start()
