@@ -13,7 +13,7 @@ Module Program
 
     Sub Main(args As String())
         Dim tokens = args.Skip(1).ToList()
-        Console.OutputEncoding = Encoding.UTF8
+        Console.OutputEncoding = New UTF8Encoding(False)
         Using listener As New HttpListener
             listener.Prefixes.Add(args(0))
             listener.Start()
