@@ -107,11 +107,13 @@ Public Class FormMain
         ' The same _logicLine instance is shared by both settings dialogs.
         Dim _formMessage As FormMessage = New FormMessage(_logicLine)
         _formMessage.ShowDialog()
+        _formMessage.Dispose()
     End Sub
 
 
     Private Sub LINEToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LINEToolStripMenuItem.Click
         Dim _formLineNotify As New FormLineNotify(_logicLine)
         _formLineNotify.ShowDialog()
+        _formLineNotify.Dispose()
     End Sub
 End Class

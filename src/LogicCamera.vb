@@ -14,6 +14,10 @@ Public Class LogicCamera
     ''' Guards start and stop. Starting twice or stopping while not running throws.
     ''' </summary>
     Dim _running As Boolean
+    ''' <summary>
+    ''' Held while a frame replaces the picture and while snap saves it.
+    ''' </summary>
+    Dim _frameLock As New Object
 
     Public Sub New(pictureBox As PictureBox)
         _pictureBox = pictureBox
@@ -41,18 +45,22 @@ Public Class LogicCamera
     ''' <param name="filePath">保存先のファイルパス</param>
     Friend Sub snap(filePath As String)
 
-        ' The wait lets frames arrive first. Before the first frame, Image is Nothing and the save
-        ' raises the NullReferenceException caught here. The "in use" exception from startCamera
-        ' is not caught.
+        ' The wait lets frames arrive first; they reach the picture through the UI thread, so call
+        ' snap from another thread. Before the first frame, Image is Nothing and the save raises the
+        ' NullReferenceException caught here. The "in use" exception from startCamera is not caught.
+        ' When the save fails, Finally stops the camera that this call started.
+        Dim started As Boolean = False
         Try
             ' カメラを起動
-            startCamera()
+            started = startCamera()
 
             ' 1秒スリープ
             Thread.Sleep(1000)
 
             ' 保存
-            _pictureBox.Image.Save(filePath, ImageFormat.Jpeg)
+            SyncLock _frameLock
+                _pictureBox.Image.Save(filePath, ImageFormat.Jpeg)
+            End SyncLock
 
             ' カメラを停止
             endCamera()
@@ -62,7 +70,11 @@ Public Class LogicCamera
         Catch ex As NullReferenceException
             Console.WriteLine(filePath)
             Console.WriteLine(ex)
-            MsgBox(ex)
+            MsgBox(ex.ToString())
+        Finally
+            If started AndAlso _running Then
+                endCamera()
+            End If
         End Try
 
     End Sub
@@ -117,7 +129,8 @@ Public Class LogicCamera
 
         If _videoSource.IsRunning Then
             _videoSource.SignalToStop()
-            ' Blocks until the capture thread ends, so no frame handler runs afterwards.
+            ' Blocks until the capture thread ends, so no frame handler runs afterwards. Frames it
+            ' already handed to the UI thread are still shown there.
             _videoSource.WaitForStop()
             _videoSource = Nothing
         End If
@@ -132,7 +145,16 @@ Public Class LogicCamera
         ' AForgeより受け取った映像をPictureBoxに表示
         Dim img As Bitmap = DirectCast(eventArgs.Frame.Clone(), Bitmap)
         ' Runs on the capture thread. The frame is cloned because AForge disposes its bitmap after
-        ' the handler returns.
-        _pictureBox.Image = img
+        ' the handler returns. The picture is replaced on the UI thread, and the frame it showed
+        ' before is disposed there.
+        _pictureBox.BeginInvoke(Sub()
+                                    SyncLock _frameLock
+                                        Dim old As Image = _pictureBox.Image
+                                        _pictureBox.Image = img
+                                        If old IsNot Nothing Then
+                                            old.Dispose()
+                                        End If
+                                    End SyncLock
+                                End Sub)
     End Sub
 End Class

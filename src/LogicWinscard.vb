@@ -207,12 +207,14 @@ Public Class LogicWinscard
                         Dim readerName As String = rdState.szReader
                         'コネクション作成
                         Dim card = connect(hContext, readerName)
-                        Dim cardId = readCardId(card)
-                        Dim balance = readBalance(card)
-                        result.cardId = cardId
-                        result.balance = balance
-
-                        disconnect(card)
+                        Try
+                            Dim cardId = readCardId(card)
+                            Dim balance = readBalance(card)
+                            result.cardId = cardId
+                            result.balance = balance
+                        Finally
+                            disconnect(card)
+                        End Try
 
                     End If
                 Next
