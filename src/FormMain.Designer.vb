@@ -35,7 +35,7 @@ Partial Class FormMain
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.Panel3 = New System.Windows.Forms.Panel()
-        Me.LabelMianMessage = New System.Windows.Forms.Label()
+        Me.LabelMainMessage = New System.Windows.Forms.Label()
         Me.MenuStrip1.SuspendLayout()
         Me.Panel3.SuspendLayout()
         Me.SuspendLayout()
@@ -129,21 +129,21 @@ Partial Class FormMain
         Me.Panel3.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.Panel3.Controls.Add(Me.LabelMianMessage)
+        Me.Panel3.Controls.Add(Me.LabelMainMessage)
         Me.Panel3.Location = New System.Drawing.Point(48, 27)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.Size = New System.Drawing.Size(417, 83)
         Me.Panel3.TabIndex = 5
         '
-        'LabelMianMessage
+        'LabelMainMessage
         '
-        Me.LabelMianMessage.AutoSize = True
-        Me.LabelMianMessage.Font = New System.Drawing.Font("メイリオ", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.LabelMianMessage.Location = New System.Drawing.Point(3, 5)
-        Me.LabelMianMessage.Name = "LabelMianMessage"
-        Me.LabelMianMessage.Size = New System.Drawing.Size(69, 28)
-        Me.LabelMianMessage.TabIndex = 0
-        Me.LabelMianMessage.Text = "・・・"
+        Me.LabelMainMessage.AutoSize = True
+        Me.LabelMainMessage.Font = New System.Drawing.Font("メイリオ", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.LabelMainMessage.Location = New System.Drawing.Point(3, 5)
+        Me.LabelMainMessage.Name = "LabelMainMessage"
+        Me.LabelMainMessage.Size = New System.Drawing.Size(69, 28)
+        Me.LabelMainMessage.TabIndex = 0
+        Me.LabelMainMessage.Text = "・・・"
         '
         'FormMain
         '
@@ -175,7 +175,7 @@ Partial Class FormMain
     Friend WithEvents Panel1 As Panel
     Friend WithEvents Panel2 As Panel
     Friend WithEvents Panel3 As Panel
-    Friend WithEvents LabelMianMessage As Label
+    Friend WithEvents LabelMainMessage As Label
     Friend WithEvents リセットToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ログアウトToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ICカードToolStripMenuItem As ToolStripMenuItem

@@ -65,7 +65,7 @@ Public Class FormMain
             _message = _userName & "さん"
         End If
         _message = _message & "おかえり！"
-        LabelMianMessage.Text = _message
+        LabelMainMessage.Text = _message
 
     End Sub
 
@@ -92,7 +92,7 @@ Public Class FormMain
     End Sub
 
     Private Sub resetMessage()
-        LabelMianMessage.Text = ""
+        LabelMainMessage.Text = ""
     End Sub
 
     Private Sub ICカードToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ICカードToolStripMenuItem.Click

@@ -29,7 +29,7 @@ Public Class FormMainTests
         My.Settings.LastUserName = "Taro"
 
         Assert.Equal({"あなたはTaroさんですか？"}, Greet("Yes"))
-        Assert.Equal("Taroさんおかえり！", _form.LabelMianMessage.Text)
+        Assert.Equal("Taroさんおかえり！", _form.LabelMainMessage.Text)
     End Sub
 
     <Fact>
@@ -37,14 +37,14 @@ Public Class FormMainTests
         My.Settings.LastUserName = "Taro"
 
         Assert.Equal({"あなたはTaroさんですか？", "あなたのお名前は？"}, Greet("No", "Hanako"))
-        Assert.Equal("Hanakoさんおかえり！", _form.LabelMianMessage.Text)
+        Assert.Equal("Hanakoさんおかえり！", _form.LabelMainMessage.Text)
         Assert.Equal("Hanako", My.Settings.LastUserName)
     End Sub
 
     <Fact>
     Public Sub EmptyAnswerGreetsWithoutName()
         Assert.Equal({"あなたのお名前は？"}, Greet(""))
-        Assert.Equal("おかえり！", _form.LabelMianMessage.Text)
+        Assert.Equal("おかえり！", _form.LabelMainMessage.Text)
         Assert.Equal("", My.Settings.LastUserName)
     End Sub
 
@@ -53,7 +53,7 @@ Public Class FormMainTests
         Greet("Taro")
         _form.ログアウトToolStripMenuItem.PerformClick()
 
-        Assert.Equal("", _form.LabelMianMessage.Text)
+        Assert.Equal("", _form.LabelMainMessage.Text)
         Assert.Equal({"あなたはTaroさんですか？"}, Greet("Yes"))
     End Sub
 
