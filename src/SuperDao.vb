@@ -82,7 +82,7 @@ Public MustInherit Class SuperDao(Of T As SuperDto)
 
     Public Sub addItem(dto As T)
         '新しいIDを採番して登録
-        dto.id = crateNewId()
+        dto.id = createNewId()
         _list.Add(dto)
         saveSetting()
     End Sub
@@ -96,7 +96,7 @@ Public MustInherit Class SuperDao(Of T As SuperDto)
     ''' <summary>
     ''' The next id is the highest id plus one, so ids 1, 2 and 5 give 6, and an empty list gives 1.
     ''' </summary>
-    Protected Function crateNewId() As Integer
+    Protected Function createNewId() As Integer
         Dim maxId As Integer = 0
         For Each item In _list
             maxId = Math.Max(maxId, item.id)
