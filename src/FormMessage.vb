@@ -22,8 +22,8 @@ Partial Public Class FormMessage
         ComboBoxSendTo.Items.Clear()
 
         Dim daoSendto = New DaoSendto()
-        Dim DrArgs = New DtoSendto()
-        Dim items = daoSendto.getItem(DrArgs)
+        Dim cnd = New DtoSendto()
+        Dim items = daoSendto.getItem(cnd)
 
         For Each item In items
             ComboBoxSendTo.Items.Add(item)

@@ -89,16 +89,16 @@ Public Class LogicCamera
         End If
 
         ' カメラを利用してビデオキャプチャを行う
-        Dim audioDevices As New FilterInfoCollection(FilterCategory.VideoInputDevice)
+        Dim videoDevices As New FilterInfoCollection(FilterCategory.VideoInputDevice)
 
         Dim videosource As String
 
         ' With no device, _running stays False.
-        If audioDevices.Count = 0 Then
+        If videoDevices.Count = 0 Then
             Return False
         Else
             ' デバイスの１番目ののカメラ
-            videosource = audioDevices(0).MonikerString
+            videosource = videoDevices(0).MonikerString
         End If
 
         ' カメラのモニターをする

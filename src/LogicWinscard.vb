@@ -252,13 +252,13 @@ Public Class LogicWinscard
     End Function
 
     Private Function connect(hContext As IntPtr, readerName As String) As IntPtr
-        Dim hCart As IntPtr = IntPtr.Zero
+        Dim hCard As IntPtr = IntPtr.Zero
         Dim dwActiveProtocol As IntPtr = IntPtr.Zero
-        Dim ret = SCardConnect(hContext, readerName, CType(&H2, UInt32), CType(&H2, UInt32), hCart, dwActiveProtocol)
+        Dim ret = SCardConnect(hContext, readerName, CType(&H2, UInt32), CType(&H2, UInt32), hCard, dwActiveProtocol)
         If ret <> 0 Then
             Throw New Exception("接続失敗" + ret.ToString())
         End If
-        Return hCart
+        Return hCard
     End Function
 
     ''' <summary>
