@@ -14,7 +14,7 @@ Public Class FormLineNotify
         _logicLine = logicLine
 
     End Sub
-    Private Sub FormMessage_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FormLineNotify_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         resetComb()
         TextBoxName.Enabled = False
         TextBoxToken.Enabled = False
@@ -57,7 +57,7 @@ Public Class FormLineNotify
         dto.url = TextBoxUrl.Text
         Dim dao As DaoSendto = New DaoSendto
         dao.addItem(dto)
-        FormMessage_Load(sender, e)
+        FormLineNotify_Load(sender, e)
     End Sub
 
     ''' <summary>
@@ -80,7 +80,7 @@ Public Class FormLineNotify
         If UtilMessageBox.OkCancel(_selected.name & "を削除します。") Then
             Dim dao As DaoSendto = New DaoSendto
             dao.deleteItem(_selected)
-            FormMessage_Load(sender, e)
+            FormLineNotify_Load(sender, e)
         End If
     End Sub
 

@@ -8,7 +8,7 @@ Public Class FormMainSelect
         ' InitializeComponent() 呼び出しの後で初期化を追加します。
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Buttonカメラ.Click
+    Private Sub Buttonカメラ_Click(sender As Object, e As EventArgs) Handles Buttonカメラ.Click
         ' The menu is hidden, not closed, so it stays alive while the dialog runs. Afterwards, End
         ' stops the whole process.
         Me.Hide()
