@@ -254,8 +254,8 @@ Public Class LogicWinscard
     Private Function connect(hContext As IntPtr, readerName As String) As IntPtr
         Dim hCard As IntPtr = IntPtr.Zero
         Dim dwActiveProtocol As IntPtr = IntPtr.Zero
-        Dim ret = SCardConnect(hContext, readerName, CType(&H2, UInt32), CType(&H2, UInt32), hCard, dwActiveProtocol)
-        If ret <> 0 Then
+        Dim ret = SCardConnect(hContext, readerName, &H2, &H2, hCard, dwActiveProtocol)
+        If ret <> SCARD_S_SUCCESS Then
             Throw New Exception("接続失敗" + ret.ToString())
         End If
         Return hCard
@@ -279,7 +279,7 @@ Public Class LogicWinscard
         Dim ret = SCardTransmit(hCard, ioRequest, sendBuffer, sendBuffLen,
                                 scardIoRequest, recvBuffer, recvBuffLen)
         ' Any nonzero return code throws.
-        If ret <> 0 Then
+        If ret <> SCARD_S_SUCCESS Then
             Throw New Exception("送信失敗" + ret.ToString())
         End If
         Return recvBuffLen
@@ -287,7 +287,7 @@ Public Class LogicWinscard
 
     Private Sub disconnect(hCard As IntPtr)
         Dim ret = SCardDisconnect(hCard, 0)
-        If ret <> 0 Then
+        If ret <> SCARD_S_SUCCESS Then
             Throw New Exception("切断失敗" + ret.ToString())
         End If
     End Sub
