@@ -31,7 +31,6 @@ Partial Public Class FormMessage
     End Sub
 
     Private Sub ButtonSendMessage_Click(sender As Object, e As EventArgs) Handles ButtonSendMessage.Click
-        Dim daoSendto = New DaoSendto()
         ' With nothing selected, sending is silently skipped. Items are cast to DtoSendto, so the
         ' list must hold only those.
         If ComboBoxSendTo.SelectedItem Is Nothing Then Exit Sub

@@ -238,8 +238,7 @@ Public Class LogicWinscard
         length = transmit(hCard, New Byte() {&HFF, &HCA, 0, 0, scard_Le}, RecvBuff)
         ' The two trailing status bytes are left out, and the rest becomes hyphenated hex, so
         ' bytes 01 2E give "01-2E".
-        Dim res = System.BitConverter.ToString(RecvBuff, 0, length - 2)
-        Return res
+        Return System.BitConverter.ToString(RecvBuff, 0, length - 2)
     End Function
 
     Private Function readBalance(hCard As IntPtr) As String
